@@ -3,10 +3,6 @@ Imports System.Drawing.Drawing2D
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-#Region "Movement Decleartions"
-    Dim MoveRight As Boolean
-    Dim MoveLeft As Boolean
-#End Region
 
 
 #Region " Windows Form Designer generated code "

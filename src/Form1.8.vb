@@ -3,9 +3,6 @@ Option Explicit On
 Imports System.ComponentModel
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
-    Private Time As Integer
-    Private Disable As Boolean
-    Private PowerTime As Integer
 
 #Region "Windows Form Designer generated code "
 #End Region
