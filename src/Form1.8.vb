@@ -242,7 +242,7 @@ Partial Public Class Form1
         Next
 
         ' Level records are stored from index 1 (LevelC + 1), and mnuSkipLevel_Click searches 1 to
-        ' 20, so index 0 is never filled.
+        ' TLevel, so index 0 is never filled.
         For intA = 0 To 20
             CurLevel(intA) = New LevelProperty
         Next
@@ -565,7 +565,7 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' The password is compared as entered against levels 1 to 20, and the first match wins. With
+    ''' The password is compared as entered against the loaded levels, and the first match wins. With
     ''' no match nothing changes. A match adds the remaining time to the score, as finishing a level
     ''' does.
     ''' </summary>
@@ -582,7 +582,7 @@ Partial Public Class Form1
 
         UnPause()
 
-        For LevelSkipTo = 1 To 20
+        For LevelSkipTo = 1 To TLevel
 
             If PasswordStr = CurLevel(LevelSkipTo).Password Then
                 Game.Level = LevelSkipTo
