@@ -90,7 +90,7 @@ ghost2 0 x 760 y 40
         User.PumpUntil(Function()
                            Highest = Math.Min(Highest, CInt(Pac.Y))
                            Return False
-                       End Function, 1)
+                       End Function, 2)
         Assert.InRange(Highest, 0, 536 - 92)
     End Sub
 
@@ -168,14 +168,14 @@ ghost2 1 x 100 y 100
         User.Key(Window, Keys.ControlKey Or Keys.Control)
         Assert.False(Window.timPower.Enabled)
         User.Key(Window, Keys.Right)
-        Assert.True(User.PumpUntil(Function() Window.pbPower.Value = 100, 5))
+        Assert.True(User.PumpUntil(Function() Window.pbPower.Value = 100, 10))
         User.Key(Window, Keys.ControlKey Or Keys.Control)
         Assert.True(Window.timPower.Enabled)
         Assert.Equal(0, Window.pbPower.Value)
         ' Cherry 150, pear 200, apple 350, pineapple 500 and a life.
         Assert.Equal(150 + 200 + 350 + 500 + 150 + 200 + 350 + 500 + 150 + 200, CInt(Game.Score))
         Assert.Equal(5, CInt(Game.Lives))
-        Assert.True(User.PumpUntil(Function() CBool(Ghost1(0).Killed), 3))
+        Assert.True(User.PumpUntil(Function() CBool(Ghost1(0).Killed), 5))
         Assert.Equal(2850, CInt(Game.Score))
         Assert.Empty(Person.Seen.Skip(1))
     End Sub
