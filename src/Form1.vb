@@ -19,7 +19,7 @@ Partial Public Class Form1
         InitializeComponent()
         ' The frame edges and the fall are measured against the panel's designed 800 x 600 pixels,
         ' so the window keeps its designed size where the system font would scale it.
-        Me.AutoScale = False
+        Me.AutoScaleMode = AutoScaleMode.None
     End Sub
 
     'Form overrides dispose to clean up the component list.
