@@ -419,6 +419,7 @@ Partial Public Class Form1
         Else
             Open.Reset()
         End If
+        Me.Focus()
     End Sub
     Private Sub mnuQuit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuQuit.Click
         Close()

@@ -56,6 +56,8 @@ ghost2 0 x 760 y 40
         Assert.Equal(9998, CInt(Ghost1(1).X))
         Assert.Equal(760, CInt(Ghost2(0).X))
         Assert.True(Window.mnuPlay.Enabled)
+        ' The window takes the keys again once the dialog has closed.
+        Assert.True(Window.Focused)
     End Sub
 
     <Fact>
