@@ -249,7 +249,7 @@ Partial Public Class Form1
 
         Dim Open As New OpenFileDialog()
 
-        ' Holds at most 5001 lines of the file.
+        ' Starts with room for 5001 lines of the file and grows as the reading needs.
         Dim FileStr(5000) As String
         Dim TextL As Integer = 0
         Dim LevelC As Integer = 0
@@ -274,12 +274,15 @@ Partial Public Class Form1
                 GameFile = GameFileStr
 
                 ' Peek returns -1 at end of stream, so every line is read, including blank ones.
-                While sr.Peek() > -1
-                    FileStr(TextL) = sr.ReadLine()
-                    TextL = TextL + 1
-                End While
-
-                sr.Close()
+                Try
+                    While sr.Peek() > -1
+                        If TextL > UBound(FileStr) Then ReDim Preserve FileStr(2 * TextL)
+                        FileStr(TextL) = sr.ReadLine()
+                        TextL = TextL + 1
+                    End While
+                Finally
+                    sr.Close()
+                End Try
 
                 For intA = 0 To TextL - 1
 

@@ -39,7 +39,7 @@ dot 0 x 700 y 100
 fruit 0 x 300 y 530 type 3
 ghost 0 x 350 y 535 xend 480 yend 535 hits 2
 ghost 1 x 400 y 40 xend 400 yend 40 hits 4
-ghost2 0 x 760 y 40
+" & New String(CChar(vbLf), 5001) & "ghost2 0 x 760 y 40
 ")
         Assert.Equal(1, TLevel)
         Assert.Equal(2, FramePLevel)
