@@ -241,7 +241,8 @@ CheckForGhost:
         If timPower.Enabled = False Then
 
             For I = FrameStart To Ghost1(0).EndNum
-                If Ghost1(I).Killed = False Then
+                ' The 9999 marker skips empty slots, whose box from 9999 to 0 would set them moving.
+                If Ghost1(I).Killed = False And Ghost1(I).X <> 9999 Then
                     Call EraceGhost(CInt(I), 1)
                     Ghost1(0).Move(I)
                     DrawGhost(1, CInt(I))
@@ -257,7 +258,7 @@ CheckForGhost:
                         ' ghost's height. Any other contact costs a life.
                         If Pac.Y + Pac.Height > Ghost1(I).Y And Pac.Y + Pac.Height < Ghost1(I).Y + Ghost1(I).Height Then
                             Ghost1(I).Hits = Ghost1(I).Hits - 1
-                            If Ghost1(I).Hits > 1 Then
+                            If Ghost1(I).Hits > 0 Then
                                 Game.Score = Game.Score + 25
                                 lblScore.Text = CStr(Game.Score)
                                 timShow.Enabled = False

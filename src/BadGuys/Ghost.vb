@@ -37,9 +37,9 @@ Public Class Ghost1Property
         xMax = MaxInt(CInt(Ghost1(Num).MoveXStart), CInt(Ghost1(Num).MoveXEnd))
         yMin = MinInt(CInt(Ghost1(Num).MoveYStart), CInt(Ghost1(Num).MoveYEnd))
         yMax = MaxInt(CInt(Ghost1(Num).MoveYStart), CInt(Ghost1(Num).MoveYEnd))
-        ' Interval comes from the shorter span, so both axes finish their run in the same number
-        ' of steps.
-        If AbsX < AbsY Then
+        ' Interval comes from the shorter span (either one when they are equal), so both axes
+        ' finish their run in the same number of steps.
+        If AbsX <= AbsY Then
             Interval = SetDiv(AbsX)
         ElseIf AbsX > AbsY Then
             Interval = SetDiv(AbsY)

@@ -129,11 +129,13 @@ dot 200 x 105 y 540
 ")
         Assert.True(User.PumpUntil(Function() CInt(Ghost1(0).X) <> 95, 2))
         Assert.True(User.PumpUntil(Function() CInt(Ghost1(0).Hits) = 2))
-        ' A stomp that leaves two hits scores 25 and 100.
+        ' A stomp that leaves hits scores 25 and 100, the one that kills 100.
         Assert.Equal(125, CInt(Game.Score))
         Assert.True(User.PumpUntil(Function() CBool(Ghost1(0).Killed)))
-        Assert.Equal(225, CInt(Game.Score))
+        Assert.Equal(350, CInt(Game.Score))
         Assert.Equal(3, CInt(Game.Lives))
+        ' The empty slot after the last ghost stays empty.
+        Assert.Equal(9999, CInt(Ghost1(1).X))
     End Sub
 
     <Fact>

@@ -64,6 +64,11 @@ Public Class RulesTests
         Assert.Equal({110, 120, 110, 100, 90}, Path)
         Assert.Equal(CRightDir, CInt(Ghost1(0).DirX))
         Assert.Equal(50, CInt(Ghost1(0).Y))
+        ' A box as wide as it is high is crossed diagonally.
+        Ghost1(0) = New BadGuys.Ghost1Property With {.X = 100, .Y = 50, .MoveXEnd = 200, .MoveYEnd = 150}
+        SetGhostDir()
+        Ghost1(0).Move(0)
+        Assert.Equal({106, 56}, {CInt(Ghost1(0).X), CInt(Ghost1(0).Y)})
     End Sub
 
     <Fact>
