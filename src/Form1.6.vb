@@ -25,14 +25,15 @@ Partial Public Class Form1
                 ' Pac coming down ==============================================================
                 If Pac.JumpHeight > 0 And YY + Pac.Height > Terrain(KK).Y And YY < Terrain(KK).Y Then
                     ' Landing on top puts the hero on the block and restores the full jump and
-                    ' both jumps. Returning here skips the side checks and every later block.
+                    ' both jumps. This block's side checks are skipped; later blocks still correct
+                    ' the hero.
                     EracePac()
                     YY = Terrain(KK).Y - Pac.Height
                     Pac.JumpHeight = Pac.JumpStart
                     Pac.JumpRemain = 2
                     DrawTerrain(KK, KK)
                     DrawDots()
-                    Return YY
+                    Continue For
                 End If
                 ' Check if Pac is going to right =================================================
                 If Pac.X <= Terrain(KK).X And Pac.X + Pac.Width >= Terrain(KK).X Then

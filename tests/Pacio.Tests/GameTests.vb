@@ -94,6 +94,10 @@ ghost 1 x 400 y 40 xend 400 yend 40 hits 4
                            Return False
                        End Function, 2)
         Assert.InRange(Highest, 0, 536 - 92)
+        ' Landing on the floor against the wall listed after it puts the hero beside the wall.
+        Pac.X = 180 : Pac.JumpHeight = 20
+        Assert.Equal(536, CInt(Window.CheckPacHitTerrain(540)))
+        Assert.Equal(176, CInt(Pac.X))
     End Sub
 
     ''' <summary>Two levels of one frame each, with a dot under the start position of each.</summary>
