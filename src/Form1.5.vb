@@ -98,7 +98,7 @@ Partial Public Class Form1
                     Pac.Y = 0
                     Exit Function
                 Else
-                    Pac.Y = 0
+                    Pac.Y = pnlGameArea.Height - Pac.Height
                 End If
 
             Case 4
@@ -106,7 +106,7 @@ Partial Public Class Form1
                     Pac.Y = pnlGameArea.Height - Pac.Height
                     Exit Function
                 Else
-                    Pac.Y = pnlGameArea.Height
+                    Pac.Y = 0
                 End If
         End Select
 

@@ -214,6 +214,11 @@ ghost2 1 x 100 y 100
         Assert.True(User.PumpUntil(Function() CInt(Game.Lives) = 2, 5))
         Assert.Equal(1, CInt(Frame.CurrentFrame))
         Assert.Equal("You Lost a Life!", Person.Seen.Last())
+        ' Going up into a frame enters it at the bottom, going down at the top.
+        Window.ChangeFrame(2, CUpDir)
+        Assert.Equal(600 - 24, CInt(Pac.Y))
+        Window.ChangeFrame(2, CDownDir)
+        Assert.Equal(0, CInt(Pac.Y))
     End Sub
 
     <Fact>
