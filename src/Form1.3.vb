@@ -2,6 +2,7 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     Public Function Pause()
+        If PauseFlag = False Then PowerPaused = timPower.Enabled
         timGame.Enabled = False
         timTimeLeft.Enabled = False
         PauseFlag = True
@@ -12,11 +13,12 @@ Partial Public Class Form1
 
     End Function
     ''' <summary>
-    ''' Only timGame and timTimeLeft are restarted here; timPower stays disabled.
+    ''' Coming out of a pause, timPower restarts only if its countdown was running then.
     ''' </summary>
     Public Function UnPause()
         timGame.Enabled = True
         timTimeLeft.Enabled = True
+        If PauseFlag = True Then timPower.Enabled = PowerPaused
         PauseFlag = False
 
         bgMusic.audioResume()

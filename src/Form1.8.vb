@@ -117,14 +117,10 @@ Partial Public Class Form1
 
     End Sub
     ''' <summary>
-    ''' Key releases are ignored while paused. LostFocus clears both move flags so movement does not
-    ''' stick.
+    ''' Key releases count while paused too, so a key let go during a pause does not keep the hero
+    ''' moving. LostFocus clears both move flags so movement does not stick.
     ''' </summary>
     Private Sub Form1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyUp
-
-        If PauseFlag = True Then
-            Exit Sub
-        End If
 
         If e.KeyCode = Keys.Right Then
             MoveRight = False

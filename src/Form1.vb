@@ -10,6 +10,8 @@ Partial Public Class Form1
     ''' </summary>
     Dim PauseFlag As Boolean, Time As Integer = 0, PlayMusic As Boolean = False, Disable As Boolean = True, MoveRight As Boolean = False, MoveLeft As Boolean = False
     Dim PowerFlag As Boolean = False, PowerTime As Integer = 120
+    ''' <summary>Whether the power countdown was running when play was paused.</summary>
+    Dim PowerPaused As Boolean = False
 
     ''' <summary>
     ''' Controls are Nothing until InitializeComponent runs, so any setup code must come after this

@@ -180,6 +180,10 @@ ghost2 1 x 100 y 100
         User.Key(Window, Keys.ControlKey Or Keys.Control)
         Assert.True(Window.timPower.Enabled)
         Assert.Equal(0, Window.pbPower.Value)
+        ' The power countdown goes on after a pause.
+        User.Key(Window, Keys.P)
+        User.Key(Window, Keys.P)
+        Assert.True(Window.timPower.Enabled)
         ' Cherry 150, pear 200, apple 350, pineapple 500 and a life.
         Assert.Equal(150 + 200 + 350 + 500 + 150 + 200 + 350 + 500 + 150 + 200, CInt(Game.Score))
         Assert.Equal(5, CInt(Game.Lives))
@@ -224,15 +228,21 @@ ghost2 1 x 100 y 100
     <Fact>
     Public Sub PauseStopsPlayAndResumeRedraws()
         Play(OneLevel)
+        User.Key(Window, Keys.Right)
         User.Key(Window, Keys.P)
         Assert.Equal("PAUSED", Window.lblDisp.Text)
         Assert.False(Window.timGame.Enabled Or Window.timTimeLeft.Enabled)
         Dim Left = Window.lblTime.Text
         User.Pump(300)
         Assert.Equal(Left, Window.lblTime.Text)
+        User.Key(Window, Keys.Right, False)
         User.Key(Window, Keys.P)
         Assert.False(Window.lblDisp.Visible)
         Assert.True(Window.timGame.Enabled And Window.timTimeLeft.Enabled)
+        ' The key released during the pause does not keep the hero walking.
+        Dim Stood = CInt(Pac.X)
+        User.Pump(200)
+        Assert.Equal(Stood, CInt(Pac.X))
         Window.mnuPause.PerformClick()
         Assert.Equal("Resume", Window.mnuPause.Text)
         Assert.False(Window.timGame.Enabled)
