@@ -317,8 +317,8 @@ Module Module1
 
             End If
 
-            'Increment the number of entries in the hiScore
-            If CurIndexHitting <> -1 Then
+            'Increment the number of entries in the hiScore; a full table drops its pushed-down row
+            If CurIndexHitting <> -1 And WriteStartIndex < NumOfEntries Then
                 WriteStartIndex = WriteStartIndex + 1
             End If
         End If
@@ -330,10 +330,10 @@ Module Module1
             HiScoreData(CurIndexHitting).Name = InputBox("You have made it to the Hiscores! Please enter your name!", "Hiscores", , -1, -1)
         End If
 
-        ' Open finds both files here because the reads above used OpenOrCreate.
-        Dim fsScoreWrite As New System.IO.FileStream(FileScore, System.IO.FileMode.Open, System.IO.FileAccess.Write, System.IO.FileShare.Read)
+        ' Create empties both files, so no line of the old table is left behind the new one.
+        Dim fsScoreWrite As New System.IO.FileStream(FileScore, System.IO.FileMode.Create, System.IO.FileAccess.Write, System.IO.FileShare.Read)
         Dim swScore As New System.IO.StreamWriter(fsScoreWrite)
-        Dim fsNameWrite As New System.IO.FileStream(FileName, System.IO.FileMode.Open, System.IO.FileAccess.Write, System.IO.FileShare.Read)
+        Dim fsNameWrite As New System.IO.FileStream(FileName, System.IO.FileMode.Create, System.IO.FileAccess.Write, System.IO.FileShare.Read)
         Dim swName As New System.IO.StreamWriter(fsNameWrite)
 
         'Write  all the Name and Score to File

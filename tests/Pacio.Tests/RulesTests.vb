@@ -93,15 +93,16 @@ Public Class RulesTests
     Public Sub HiScoreOfAFullTableTakesOnlyAHigherScore()
         Dim Scores = Enumerable.Range(1, 10).Select(Function(n) CStr(1100 - n * 100)).ToArray()
         Dim Names = Enumerable.Range(1, 10).Select(Function(n) "P" & n).ToArray()
-        File.WriteAllLines("score.hsf", Scores)
-        File.WriteAllLines("name.hsf", Names)
+        ' Files longer than the table keep only its rows.
+        File.WriteAllLines("score.hsf", Scores.Concat({"20", "10"}))
+        File.WriteAllLines("name.hsf", Names.Concat({"Q", "R"}))
         HandleHiScore(10, "score.hsf", "name.hsf", 50)
         Assert.Empty(Person.Seen)
         Assert.Equal(Scores, File.ReadAllLines("score.hsf"))
         Person.Answer("OK", "Top")
         HandleHiScore(10, "score.hsf", "name.hsf", 2000)
-        Assert.Equal({"2000"}.Concat(Scores.Take(9)), File.ReadAllLines("score.hsf").Take(10))
-        Assert.Equal({"Top"}.Concat(Names.Take(9)), File.ReadAllLines("name.hsf").Take(10))
+        Assert.Equal({"2000"}.Concat(Scores.Take(9)), File.ReadAllLines("score.hsf"))
+        Assert.Equal({"Top"}.Concat(Names.Take(9)), File.ReadAllLines("name.hsf"))
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
