@@ -44,7 +44,7 @@ Partial Public Class Form1
 #Region "Draw Fruit"
     Function DrawFruit()
 
-        For FruitNum As Integer = FrameStart To Dot(0).EndNum
+        For FruitNum As Integer = FrameStart To Fruit(0).EndNum
             ' A fruit is skipped when eaten or when its X is 9999.
             If Fruit(FruitNum).Eaten = False And Fruit(FruitNum).X <> 9999 Then
                 ' A Type outside 1 to 4 draws nothing.

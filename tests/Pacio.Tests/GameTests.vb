@@ -172,6 +172,10 @@ ghost2 1 x 100 y 100
     Public Sub FruitScoresAndChargesThePowerThatEatsGhosts()
         Dim Fruits = String.Join(vbLf, Enumerable.Range(0, 10).Select(Function(k) "fruit " & k & " x " & (130 + 25 * k) & " y 540 type " & (k Mod 4 + 1)))
         Play(OneLevel & Fruits & vbLf & "ghost 0 x 450 y 535 xend 470 yend 535 hits 3" & vbLf)
+        ' Every fruit is drawn, though the frame has fewer dots.
+        Dim Shot As New Drawing.Bitmap(1, 1)
+        Drawing.Graphics.FromImage(Shot).CopyFromScreen(Window.pnlGameArea.PointToScreen(New Drawing.Point(362, 547)), Drawing.Point.Empty, Shot.Size)
+        Assert.NotEqual(Window.pnlGameArea.BackColor.ToArgb(), Shot.GetPixel(0, 0).ToArgb())
         ' Ctrl does nothing while the bar is not full.
         User.Key(Window, Keys.ControlKey Or Keys.Control)
         Assert.False(Window.timPower.Enabled)
