@@ -1,6 +1,6 @@
 ''' <summary>
 ''' The game window as Welcome's Play Game opens it, with level files that each test writes and
-''' opens through File > Open Game (J6 to J20).
+''' opens through File > Open Game.
 ''' </summary>
 Public Class GameTests
     Implements IDisposable

@@ -1,4 +1,4 @@
-''' <summary>The Welcome menu and the screens its buttons open (J1 to J4).</summary>
+''' <summary>The Welcome menu and the screens its buttons open.</summary>
 Public Class WelcomeTests
     Implements IDisposable
 
