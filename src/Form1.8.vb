@@ -251,7 +251,6 @@ Partial Public Class Form1
         Dim LevelC As Integer = 0
         Dim intC As Integer = -1
         Dim GhostCount As Integer = -1
-        Dim intB As Integer
         Dim Str As String
         Dim ObjKind As String
 

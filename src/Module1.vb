@@ -1,7 +1,6 @@
 Imports gscore10
 Imports System.Runtime.InteropServices
 Module Module1
-    Dim I As Integer
     Public bgMusic As New gscore10.audio
     Public Pac As New Player
     Public Game As New GameProperty
@@ -98,7 +97,6 @@ Module Module1
     ''' </summary>
     Public Function SplitString(ByRef inputString As String, ByRef leftString As String)
         Dim indexSpace As Integer
-        Dim i As Integer
         Dim Length As Integer
 
         If inputString = Nothing Then Return -1
@@ -128,9 +126,7 @@ Module Module1
         Dim FruitFlag As Integer
         Dim Ghost1Flag As Integer
         Dim DotFlag As Integer
-        Dim PillFlag As Integer
         Dim Ghost2Flag As Integer
-        Dim Ghost3Flag As Integer
 
         ' FrameStart must already point at the current frame. Element 0's EndNum gets the first
         ' sentinel index in the block for each type, and keeps its old value if the block has
