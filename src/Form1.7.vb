@@ -37,10 +37,7 @@ CheckForGround:
         If Pac.JumpHeight <> Pac.JumpStart Then
             If Pac.JumpHeight < 20 Then Pac.JumpHeight = Pac.JumpHeight + 1
             If Pac.JumpHeight > 20 Then Pac.JumpHeight = Pac.JumpHeight - 1
-            Dim CurrentY As Integer = CInt(Pac.Y + Pac.JumpHeight)
-            Dim NewY As Integer = -1
-
-            NewY = CInt(CheckPacHitTerrain(CurrentY))
+            Dim NewY As Integer = CheckPacHitTerrain(Pac.Y + Pac.JumpHeight)
 
             EracePac()
 
@@ -63,7 +60,7 @@ CheckForDots:
                 lblDotsCollected.Text = CStr(CDbl(lblDotsCollected.Text) + 1)
                 lblDotsLeft.Text = CStr(CDbl(lblDotsLeft.Text) - 1)
                 Game.Score = Game.Score + 200
-                lblScore.Text = CStr(Game.Score)
+                lblScore.Text = Game.Score
                 ' Turning timShow off and on again restarts its interval, so each new message
                 ' stays up for the full time.
                 timShow.Enabled = False
@@ -129,7 +126,7 @@ CheckForLevelPassed:
 
                 timTimeLeft.Enabled = True
 
-                lblDotsCollected.Text = CStr(0)
+                lblDotsCollected.Text = 0
                 lblDisp.Visible = False
                 Game.Score = Game.Score + Game.TimeLeft
                 lblScore.Text = Game.Score
@@ -148,7 +145,7 @@ CheckForFrameMove:
         If Pac.X > pnlGameArea.Width Then
             Frame.CurrentFrame = Frame.CurrentFrame + 1
 
-            For I = CInt(Frame.CurrentFrame) To FramePLevel
+            For I = Frame.CurrentFrame To FramePLevel
                 K = GetFrameStartIndex(Game.Level, I)
                 If Terrain(K).X = 9999 Then
                     X = X + 1
@@ -161,19 +158,19 @@ CheckForFrameMove:
             ' 1) runs.
             If X = FramePLevel - Frame.CurrentFrame + 1 Then
                 Frame.CurrentFrame = Frame.CurrentFrame - 1
-                FrameStart = GetFrameStartIndex(Game.Level, CInt(Frame.CurrentFrame))
+                FrameStart = GetFrameStartIndex(Game.Level, Frame.CurrentFrame)
                 ' Each frame owns 200 consecutive slots, so the last one is FrameStart + 199.
                 FrameEnd = FrameStart + 200 - 1
                 ChangeFrame(0, 1)
                 Exit Sub
             Else
-                FrameStart = GetFrameStartIndex(Game.Level, CInt(Frame.CurrentFrame))
+                FrameStart = GetFrameStartIndex(Game.Level, Frame.CurrentFrame)
                 FrameEnd = FrameStart + 200 - 1
 
                 If Terrain(FrameStart).X = 9999 Then
                     Exit Sub
                 Else
-                    ChangeFrame(CInt(Frame.CurrentFrame), 1)
+                    ChangeFrame(Frame.CurrentFrame, 1)
                 End If
             End If
         End If
@@ -187,13 +184,13 @@ CheckForFrameBack:
                 Exit Sub
             Else
                 Frame.CurrentFrame = Frame.CurrentFrame - 1
-                FrameStart = GetFrameStartIndex(Game.Level, CInt(Frame.CurrentFrame))
+                FrameStart = GetFrameStartIndex(Game.Level, Frame.CurrentFrame)
                 FrameEnd = FrameStart + 200 - 1
 
                 If Terrain(FrameStart).X = 9999 Then
                     Exit Sub
                 Else
-                    ChangeFrame(CInt(Frame.CurrentFrame), 2)
+                    ChangeFrame(Frame.CurrentFrame, 2)
                 End If
             End If
         End If
@@ -213,10 +210,10 @@ CheckForFrameDown:
                 Me.Close()
                 Exit Sub
             End If
-            lblLives.Text = CStr(Game.Lives)
+            lblLives.Text = Game.Lives
             ' The start position is reset before IntGame, so the respawn happens at the level
             ' start rather than the fall point.
-            Game.SetStartPos(CInt(Game.Level))
+            Game.SetStartPos(Game.Level)
             Call IntGame()
             UnPause()
             Exit Sub
@@ -243,29 +240,29 @@ CheckForGhost:
             For I = FrameStart To Ghost1(0).EndNum
                 ' The 9999 marker skips empty slots, whose box from 9999 to 0 would set them moving.
                 If Ghost1(I).Killed = False And Ghost1(I).X <> 9999 Then
-                    Call EraceGhost(CInt(I), 1)
+                    Call EraceGhost(I, 1)
                     Ghost1(0).Move(I)
-                    DrawGhost(1, CInt(I))
+                    DrawGhost(1, I)
                     For J = FrameStart To Terrain(0).EndNum
                         ' Terrain overlapped by the ghost is redrawn over it, so moving ghosts do
                         ' not paint over platforms.
                         If Ghost1(I).X + Ghost1(I).Width > Terrain(J).X And Ghost1(I).X < Terrain(J).X + Terrain(J).Width And Ghost1(I).Y + Ghost1(I).Height > Terrain(J).Y And Ghost1(I).Y < Terrain(J).Y + Terrain(J).Height Then
-                            Call DrawTerrain(CInt(J), CInt(J))
+                            Call DrawTerrain(J, J)
                         End If
                     Next J
-                    If Pac.CheckHits(CInt(Ghost1(I).X), CInt(Ghost1(I).Y), CInt(Ghost1(I).Width), CInt(Ghost1(I).Height)) = True Then
+                    If Pac.CheckHits(Ghost1(I).X, Ghost1(I).Y, Ghost1(I).Width, Ghost1(I).Height) = True Then
                         ' Contact is a stomp only when Pac's bottom lies strictly inside the
                         ' ghost's height. Any other contact costs a life.
                         If Pac.Y + Pac.Height > Ghost1(I).Y And Pac.Y + Pac.Height < Ghost1(I).Y + Ghost1(I).Height Then
                             Ghost1(I).Hits = Ghost1(I).Hits - 1
                             If Ghost1(I).Hits > 0 Then
                                 Game.Score = Game.Score + 25
-                                lblScore.Text = CStr(Game.Score)
+                                lblScore.Text = Game.Score
                                 timShow.Enabled = False
                                 lblShow.Text = "Jumped on Ghost, " & "Hits Left:" & Ghost1(I).Hits & ", Score + 25"
                                 If Ghost1(I).Hits = 2 Or Ghost1(I).Hits = 1 Then
                                     Game.Score = Game.Score + 100
-                                    lblScore.Text = CStr(Game.Score)
+                                    lblScore.Text = Game.Score
                                     Game.TimeLeft = Game.TimeLeft + 50
                                 End If
                                 timShow.Enabled = True
@@ -285,9 +282,9 @@ CheckForGhost:
                             ' tick.
                             If Ghost1(I).Hits > 0 Then Exit For
                             Ghost1(I).Killed = True
-                            Call EraceGhost(CInt(I), 1)
+                            Call EraceGhost(I, 1)
                             Game.Score = Game.Score + 100
-                            lblScore.Text = CStr(Game.Score)
+                            lblScore.Text = Game.Score
                             Game.TimeLeft = Game.TimeLeft + 50
                             Exit For
                         Else
@@ -296,7 +293,7 @@ CheckForGhost:
                                 Me.Close()
                                 Exit Sub
                             End If
-                            lblLives.Text = CStr(Game.Lives)
+                            lblLives.Text = Game.Lives
                             Call IntGame()
                             UnPause()
                             Exit Sub
@@ -309,23 +306,23 @@ CheckForGhost:
                 ' The 9999 marker skips empty slots. Homing ghosts freeze once the power bar is
                 ' full.
                 If Ghost2(I).Killed = False And Ghost2(I).X <> 9999 And PowerFlag = False Then
-                    Call EraceGhost(CInt(I), 2)
+                    Call EraceGhost(I, 2)
                     Ghost2(0).Move(I, 4)
-                    DrawGhost(2, CInt(I))
+                    DrawGhost(2, I)
                     For J = FrameStart To Terrain(0).EndNum
                         If Ghost2(I).X + Ghost2(I).Width > Terrain(J).X And Ghost2(I).X < Terrain(J).X + Terrain(J).Width And Ghost2(I).Y + Ghost2(I).Height > Terrain(J).Y And Ghost2(I).Y < Terrain(J).Y + Terrain(J).Height Then
-                            Call DrawTerrain(CInt(J), CInt(J))
+                            Call DrawTerrain(J, J)
                         End If
                     Next J
-                    If Pac.CheckHits(CInt(Ghost2(I).X), CInt(Ghost2(I).Y), CInt(Ghost2(I).Width), CInt(Ghost2(I).Height)) = True Then
+                    If Pac.CheckHits(Ghost2(I).X, Ghost2(I).Y, Ghost2(I).Width, Ghost2(I).Height) = True Then
                         ' A homing ghost is stomped only while Pac is off the jump start value,
                         ' with his top above the ghost's top and his bottom below it.
                         If Pac.JumpHeight <> Pac.JumpStart And Pac.Y + Pac.Height > Ghost2(I).Y And Pac.Y < Ghost2(I).Y Then
                             Ghost2(I).Killed = True
-                            Call EraceGhost(CInt(I), 2)
+                            Call EraceGhost(I, 2)
                             Pac.JumpHeight = -Pac.JumpStart
                             Game.Score = Game.Score + 250
-                            lblScore.Text = CStr(Game.Score)
+                            lblScore.Text = Game.Score
                             Game.TimeLeft = Game.TimeLeft + 100
                             timShow.Enabled = False
                             PlaySoundFile("sound/jumpghost.wav")
@@ -338,7 +335,7 @@ CheckForGhost:
                                 Me.Close()
                                 Exit Sub
                             End If
-                            lblLives.Text = CStr(Game.Lives)
+                            lblLives.Text = Game.Lives
                             Call IntGame()
                             UnPause()
                             Exit Sub
@@ -370,9 +367,9 @@ CheckForGhost:
                         Game.Score = Game.Score + 500
                         Game.Lives = Game.Lives + 1
                         lblShow.Text = "Collected Pineapple, Score + 500, + 1 EXTRA LIFE"
-                        lblLives.Text = CStr(Game.Lives)
+                        lblLives.Text = Game.Lives
                 End Select
-                lblScore.Text = CStr(Game.Score)
+                lblScore.Text = Game.Score
                 timShow.Enabled = False
                 timShow.Enabled = True
                 ' Each fruit adds 10 to the power bar while it is below 100. From empty, ten
@@ -392,11 +389,11 @@ CheckForGhost:
 
             For I = FrameStart To Ghost1(0).EndNum
                 If Ghost1(I).Killed = False Then
-                    If Pac.CheckHits(CInt(Ghost1(I).X), CInt(Ghost1(I).Y), CInt(Ghost1(I).Width), CInt(Ghost1(I).Height)) = True Then
+                    If Pac.CheckHits(Ghost1(I).X, Ghost1(I).Y, Ghost1(I).Width, Ghost1(I).Height) = True Then
                         Ghost1(I).Killed = True
-                        Call EraceGhost(CInt(I), 1)
+                        Call EraceGhost(I, 1)
                         Game.Score = Game.Score + 100
-                        lblScore.Text = CStr(Game.Score)
+                        lblScore.Text = Game.Score
                         Game.TimeLeft = Game.TimeLeft + 50
                         timShow.Enabled = False
                         PlaySoundFile("sound/eatfruit.wav")
@@ -408,11 +405,11 @@ CheckForGhost:
 
             For I = FrameStart To Ghost2(0).EndNum
                 If Ghost2(I).Killed = False Then
-                    If Pac.CheckHits(CInt(Ghost2(I).X), CInt(Ghost2(I).Y), CInt(Ghost2(I).Width), CInt(Ghost2(I).Height)) = True Then
+                    If Pac.CheckHits(Ghost2(I).X, Ghost2(I).Y, Ghost2(I).Width, Ghost2(I).Height) = True Then
                         Ghost2(I).Killed = True
-                        Call EraceGhost(CInt(I), 2)
+                        Call EraceGhost(I, 2)
                         Game.Score = Game.Score + 250
-                        lblScore.Text = CStr(Game.Score)
+                        lblScore.Text = Game.Score
                         Game.TimeLeft = Game.TimeLeft + 100
                         timShow.Enabled = False
                         PlaySoundFile("sound/eatfruit.wav")

@@ -250,7 +250,6 @@ Partial Public Class Form1
         Dim TextL As Integer = 0
         Dim LevelC As Integer = 0
         Dim intC As Integer = -1
-        Dim GhostCount As Integer = -1
         Dim Str As String
         Dim ObjKind As String
 
@@ -260,13 +259,10 @@ Partial Public Class Form1
 
             If Open.FileName = "" Then
             Else
-                Dim GameFileStr As String
-                GameFileStr = Open.FileName
-
-                Dim fs As New IO.FileStream(GameFileStr, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read)
+                Dim fs As New IO.FileStream(Open.FileName, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read)
                 Dim sr As New IO.StreamReader(fs)
 
-                GameFile = GameFileStr
+                GameFile = Open.FileName
 
                 ' Peek returns -1 at end of stream, so every line is read, including blank ones.
                 Try
@@ -356,12 +352,10 @@ Partial Public Class Form1
                                 ' A ghost with Hits of 4 becomes a Ghost2 in the same slot index.
                                 If Ghost1(intC).Hits = 4 Then
 
-                                    GhostCount = intC
-
-                                    Ghost2(GhostCount).X = Ghost1(intC).X
-                                    Ghost2(GhostCount).Y = Ghost1(intC).Y
-                                    Ghost2(GhostCount).MoveXStart = Ghost2(GhostCount).X
-                                    Ghost2(GhostCount).MoveYStart = Ghost2(GhostCount).Y
+                                    Ghost2(intC).X = Ghost1(intC).X
+                                    Ghost2(intC).Y = Ghost1(intC).Y
+                                    Ghost2(intC).MoveXStart = Ghost2(intC).X
+                                    Ghost2(intC).MoveYStart = Ghost2(intC).Y
 
                                     ' The emptied Ghost1 slot is parked at 9998, not 9999, so
                                     ' mnuPlay_Click still treats it as present and resets it to
@@ -535,7 +529,7 @@ Partial Public Class Form1
                 If Terrain(FrameStart).X = 9999 Then
                     Exit Sub
                 End If
-                ChangeFrame(CInt(Frame.CurrentFrame), 1)
+                ChangeFrame(Frame.CurrentFrame, 1)
             End If
         End If
 
@@ -552,7 +546,7 @@ Partial Public Class Form1
             If Terrain(FrameStart).X = 9999 Then
                 Exit Sub
             End If
-            ChangeFrame(CInt(Frame.CurrentFrame), 2)
+            ChangeFrame(Frame.CurrentFrame, 2)
         End If
         If CheatStr = "livestrong" Then
             Game.Lives = Game.Lives + 1

@@ -31,12 +31,12 @@ Public Class Ghost1Property
         Dim xMax As Integer
         Dim yMin As Integer
         Dim yMax As Integer
-        AbsX = ABSINT(CInt(Ghost1(Num).MoveXStart - Ghost1(Num).MoveXEnd))
-        AbsY = ABSINT(CInt(Ghost1(Num).MoveYStart - Ghost1(Num).MoveYEnd))
-        xMin = MinInt(CInt(Ghost1(Num).MoveXStart), CInt(Ghost1(Num).MoveXEnd))
-        xMax = MaxInt(CInt(Ghost1(Num).MoveXStart), CInt(Ghost1(Num).MoveXEnd))
-        yMin = MinInt(CInt(Ghost1(Num).MoveYStart), CInt(Ghost1(Num).MoveYEnd))
-        yMax = MaxInt(CInt(Ghost1(Num).MoveYStart), CInt(Ghost1(Num).MoveYEnd))
+        AbsX = ABSINT(Ghost1(Num).MoveXStart - Ghost1(Num).MoveXEnd)
+        AbsY = ABSINT(Ghost1(Num).MoveYStart - Ghost1(Num).MoveYEnd)
+        xMin = MinInt(Ghost1(Num).MoveXStart, Ghost1(Num).MoveXEnd)
+        xMax = MaxInt(Ghost1(Num).MoveXStart, Ghost1(Num).MoveXEnd)
+        yMin = MinInt(Ghost1(Num).MoveYStart, Ghost1(Num).MoveYEnd)
+        yMax = MaxInt(Ghost1(Num).MoveYStart, Ghost1(Num).MoveYEnd)
         ' Interval comes from the shorter span (either one when they are equal), so both axes
         ' finish their run in the same number of steps.
         If AbsX <= AbsY Then
@@ -162,7 +162,7 @@ Public Class Ghost1Property
             Case 700 To 15000
                 Dis = 143
         End Select
-        Return (CInt(Dis))
+        Return Dis
     End Function
 
 
