@@ -28,24 +28,24 @@ Partial Public Class Form1
         ' Both bounds are inclusive; if StartNum is greater than EndNum nothing is drawn.
         For i = StartNum To EndNum
             ' Entries whose X is 9999 are skipped, so they stay in the range but are never drawn.
-            If Terrain(i).X <> 9999 Then
+            If Terrain(i).X <> CDefault Then
                 ' Colours 1 to 8 pick picTerrain1 to picTerrain8; any other value draws nothing.
                 Select Case Terrain(i).Color
-                    Case 1
+                    Case CBlue
                         MyGraphics.DrawImage(picTerrain1.Image, Terrain(i).X, Terrain(i).Y, Terrain(i).Width, Terrain(i).Height)
-                    Case 2
+                    Case CDkBlue
                         MyGraphics.DrawImage(picTerrain2.Image, Terrain(i).X, Terrain(i).Y, Terrain(i).Width, Terrain(i).Height)
-                    Case 3
+                    Case CRed
                         MyGraphics.DrawImage(picTerrain3.Image, Terrain(i).X, Terrain(i).Y, Terrain(i).Width, Terrain(i).Height)
-                    Case 4
+                    Case CBrown
                         MyGraphics.DrawImage(picTerrain4.Image, Terrain(i).X, Terrain(i).Y, Terrain(i).Width, Terrain(i).Height)
-                    Case 5
+                    Case CWhite
                         MyGraphics.DrawImage(picTerrain5.Image, Terrain(i).X, Terrain(i).Y, Terrain(i).Width, Terrain(i).Height)
-                    Case 6
+                    Case CGreen
                         MyGraphics.DrawImage(picTerrain6.Image, Terrain(i).X, Terrain(i).Y, Terrain(i).Width, Terrain(i).Height)
-                    Case 7
+                    Case CBlack
                         MyGraphics.DrawImage(picTerrain7.Image, Terrain(i).X, Terrain(i).Y, Terrain(i).Width, Terrain(i).Height)
-                    Case 8
+                    Case CYellow
                         MyGraphics.DrawImage(picTerrain8.Image, Terrain(i).X, Terrain(i).Y, Terrain(i).Width, Terrain(i).Height)
                 End Select
             End If
@@ -56,7 +56,7 @@ Partial Public Class Form1
         Dim i As Integer
         ' The upper bound comes from Dot(0).EndNum, not from the array length, and is inclusive.
         For i = FrameStart To Dot(0).EndNum
-            If Dot(i).Eaten = False And Dot(i).X <> 9999 Then
+            If Dot(i).Eaten = False And Dot(i).X <> CDefault Then
                 MyGraphics.DrawImage(picDot.Image, Dot(i).X, Dot(i).Y, Dot(i).Width, Dot(i).Height)
             End If
         Next
@@ -66,7 +66,7 @@ Partial Public Class Form1
     ''' DrawDots still draws the dot while Eaten is False.
     ''' </summary>
     Public Function EraceDots(ByVal Num As Integer)
-        If Dot(Num).X <> 9999 Then
+        If Dot(Num).X <> CDefault Then
             MyGraphics.FillRectangle(BlankBrush, Dot(Num).X, Dot(Num).Y, Dot(Num).Width, Dot(Num).Height)
         End If
     End Function

@@ -10,33 +10,33 @@ Partial Public Class Form1
 
             Case 1
                 ' An X of 9999 marks an enemy off the board, so it is neither drawn nor erased.
-                If Ghost1(Num).X <> 9999 Then
+                If Ghost1(Num).X <> CDefault Then
                     If Ghost1(Num).Killed = False Then
                         ' Hits picks the picture set: 1, 2 and 3 use the Ghost1, Ghost2 and Ghost3
                         ' pictures. Any other value draws nothing.
                         If Ghost1(Num).Hits = 1 Then
                             ' DirX 1 faces right and 2 faces left. Any other value leaves the
                             ' enemy undrawn this frame.
-                            If Ghost1(Num).DirX = 1 Then
+                            If Ghost1(Num).DirX = CRightDir Then
                                 MyGraphics.DrawImage(picGhost1Right.Image, Ghost1(Num).X, Ghost1(Num).Y, Ghost1(Num).Width, Ghost1(Num).Height)
                             End If
-                            If Ghost1(Num).DirX = 2 Then
+                            If Ghost1(Num).DirX = CLeftDir Then
                                 MyGraphics.DrawImage(picGhost1Left.Image, Ghost1(Num).X, Ghost1(Num).Y, Ghost1(Num).Width, Ghost1(Num).Height)
                             End If
                         End If
                         If Ghost1(Num).Hits = 2 Then
-                            If Ghost1(Num).DirX = 1 Then
+                            If Ghost1(Num).DirX = CRightDir Then
                                 MyGraphics.DrawImage(picGhost2Right.Image, Ghost1(Num).X, Ghost1(Num).Y, Ghost1(Num).Width, Ghost1(Num).Height)
                             End If
-                            If Ghost1(Num).DirX = 2 Then
+                            If Ghost1(Num).DirX = CLeftDir Then
                                 MyGraphics.DrawImage(picGhost2Left.Image, Ghost1(Num).X, Ghost1(Num).Y, Ghost1(Num).Width, Ghost1(Num).Height)
                             End If
                         End If
                         If Ghost1(Num).Hits = 3 Then
-                            If Ghost1(Num).DirX = 1 Then
+                            If Ghost1(Num).DirX = CRightDir Then
                                 MyGraphics.DrawImage(picGhost3Right.Image, Ghost1(Num).X, Ghost1(Num).Y, Ghost1(Num).Width, Ghost1(Num).Height)
                             End If
-                            If Ghost1(Num).DirX = 2 Then
+                            If Ghost1(Num).DirX = CLeftDir Then
                                 MyGraphics.DrawImage(picGhost3Left.Image, Ghost1(Num).X, Ghost1(Num).Y, Ghost1(Num).Width, Ghost1(Num).Height)
                             End If
                         End If
@@ -44,13 +44,13 @@ Partial Public Class Form1
                 End If
 
             Case 2
-                If Ghost2(Num).X <> 9999 Then
+                If Ghost2(Num).X <> CDefault Then
                     If Ghost2(Num).Killed = False Then
                         ' This type always uses the Ghost4 pictures and ignores Hits.
-                        If Ghost2(Num).DirX = 1 Then
+                        If Ghost2(Num).DirX = CRightDir Then
                             MyGraphics.DrawImage(picGhost4Right.Image, Ghost2(Num).X, Ghost2(Num).Y, Ghost2(Num).Width, Ghost2(Num).Height)
                         End If
-                        If Ghost2(Num).DirX = 2 Then
+                        If Ghost2(Num).DirX = CLeftDir Then
                             MyGraphics.DrawImage(picGhost4Left.Image, Ghost2(Num).X, Ghost2(Num).Y, Ghost2(Num).Width, Ghost2(Num).Height)
                         End If
                     End If
@@ -73,12 +73,12 @@ Partial Public Class Form1
         Select Case Ghost
 
             Case 1
-                If Ghost1(Num).X <> 9999 Then
+                If Ghost1(Num).X <> CDefault Then
                     MyGraphics.FillRectangle(BlankBrush, Ghost1(Num).X, Ghost1(Num).Y, Ghost1(Num).Width, Ghost1(Num).Height)
                 End If
 
             Case 2
-                If Ghost2(Num).X <> 9999 Then
+                If Ghost2(Num).X <> CDefault Then
                     MyGraphics.FillRectangle(BlankBrush, Ghost2(Num).X, Ghost2(Num).Y, Ghost2(Num).Width, Ghost2(Num).Height)
                 End If
 

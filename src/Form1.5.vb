@@ -8,26 +8,26 @@ Partial Public Class Form1
     ''' Pac.ImgNum. 0 redraws whichever facing was stored last, and any other value draws nothing.
     ''' </summary>
     Function DrawPac(ByVal ImgNum As Integer)
-        If ImgNum = 1 Then
+        If ImgNum = RightImg Then
 
             MyGraphics.DrawImage(picRight.Image, Pac.X, Pac.Y, Pac.Width, _
                                 Pac.Height)
-            Pac.ImgNum = 1
+            Pac.ImgNum = RightImg
         End If
 
-        If ImgNum = 2 Then
+        If ImgNum = LeftImg Then
 
             MyGraphics.DrawImage(picLeft.Image, Pac.X, Pac.Y, Pac.Width, _
                         Pac.Height)
-            Pac.ImgNum = 2
+            Pac.ImgNum = LeftImg
         End If
         If ImgNum = 0 Then
 
-            If Pac.ImgNum = 1 Then
+            If Pac.ImgNum = RightImg Then
                 MyGraphics.DrawImage(picRight.Image, Pac.X, Pac.Y, Pac.Width, _
                                 Pac.Height)
             End If
-            If Pac.ImgNum = 2 Then
+            If Pac.ImgNum = LeftImg Then
 
                 MyGraphics.DrawImage(picLeft.Image, Pac.X, Pac.Y, Pac.Width, _
                                 Pac.Height)
@@ -46,20 +46,20 @@ Partial Public Class Form1
 
         For FruitNum As Integer = FrameStart To Fruit(0).EndNum
             ' A fruit is skipped when eaten or when its X is 9999.
-            If Fruit(FruitNum).Eaten = False And Fruit(FruitNum).X <> 9999 Then
+            If Fruit(FruitNum).Eaten = False And Fruit(FruitNum).X <> CDefault Then
                 ' A Type outside 1 to 4 draws nothing.
                 Select Case Fruit(FruitNum).Type
-                    Case 1
+                    Case CCherry
                         MyGraphics.DrawImage(picCherry.Image, Fruit(FruitNum).X, _
                         Fruit(FruitNum).Y, Fruit(FruitNum).Width, Fruit(FruitNum).Height)
-                    Case 3
+                    Case CApple
                         MyGraphics.DrawImage(picApple.Image, Fruit(FruitNum).X, _
                         Fruit(FruitNum).Y, Fruit(FruitNum).Width, Fruit(FruitNum).Height)
 
-                    Case 2
+                    Case CPear
                         MyGraphics.DrawImage(picPear.Image, Fruit(FruitNum).X, _
                         Fruit(FruitNum).Y, Fruit(FruitNum).Width, Fruit(FruitNum).Height)
-                    Case 4
+                    Case CPineapple
                         MyGraphics.DrawImage(picPineapple.Image, Fruit(FruitNum).X, _
                         Fruit(FruitNum).Y, Fruit(FruitNum).Width, Fruit(FruitNum).Height)
 
@@ -76,7 +76,7 @@ Partial Public Class Form1
 #End Region
     Function ChangeFrame(ByVal FrameNum As Integer, ByVal Dir As Integer)
         Select Case Dir
-            Case 1
+            Case CRightDir
                 ' With FrameNum 0 the player is only set against the panel edge. The function
                 ' returns before chasers are reset or anything is redrawn.
                 If FrameNum = 0 Then
@@ -85,7 +85,7 @@ Partial Public Class Form1
                 Else
                     Pac.X = 1
                 End If
-            Case 2
+            Case CLeftDir
                 If FrameNum = 0 Then
                     Pac.X = 0
                     Exit Function
@@ -93,7 +93,7 @@ Partial Public Class Form1
                     Pac.X = pnlGameArea.Width
                 End If
 
-            Case 3
+            Case CUpDir
                 If FrameNum = 0 Then
                     Pac.Y = 0
                     Exit Function
@@ -101,7 +101,7 @@ Partial Public Class Form1
                     Pac.Y = pnlGameArea.Height - Pac.Height
                 End If
 
-            Case 4
+            Case CDownDir
                 If FrameNum = 0 Then
                     Pac.Y = pnlGameArea.Height - Pac.Height
                     Exit Function
@@ -113,7 +113,7 @@ Partial Public Class Form1
 
         ' Every chaser in both arrays goes back to its MoveXStart and MoveYStart position. Both
         ' arrays must reach index 84000.
-        For GhostNum As Integer = 0 To 84000
+        For GhostNum As Integer = 0 To CTotalObj
             Ghost2(GhostNum).X = Ghost2(GhostNum).MoveXStart
             Ghost2(GhostNum).Y = Ghost2(GhostNum).MoveYStart
             Ghost1(GhostNum).X = Ghost1(GhostNum).MoveXStart

@@ -101,7 +101,7 @@ Partial Public Class Form1
         ' Terrain is drawn before the hero is placed and drawn.
         DrawTerrain(FrameStart, Terrain(0).EndNum) ' redraw the terrian
         Game.SetStartPos(Game.Level)
-        DrawPac(1)
+        DrawPac(RightImg)
         DrawDots()
         Dim LL As Integer
         For LL = FrameStart To Ghost1(0).EndNum

@@ -147,7 +147,7 @@ CheckForFrameMove:
 
             For I = Frame.CurrentFrame To FramePLevel
                 K = GetFrameStartIndex(Game.Level, I)
-                If Terrain(K).X = 9999 Then
+                If Terrain(K).X = CDefault Then
                     X = X + 1
                 End If
             Next I
@@ -160,17 +160,17 @@ CheckForFrameMove:
                 Frame.CurrentFrame = Frame.CurrentFrame - 1
                 FrameStart = GetFrameStartIndex(Game.Level, Frame.CurrentFrame)
                 ' Each frame owns 200 consecutive slots, so the last one is FrameStart + 199.
-                FrameEnd = FrameStart + 200 - 1
-                ChangeFrame(0, 1)
+                FrameEnd = FrameStart + CMaxObjPerFrame - 1
+                ChangeFrame(0, CRightDir)
                 Exit Sub
             Else
                 FrameStart = GetFrameStartIndex(Game.Level, Frame.CurrentFrame)
-                FrameEnd = FrameStart + 200 - 1
+                FrameEnd = FrameStart + CMaxObjPerFrame - 1
 
-                If Terrain(FrameStart).X = 9999 Then
+                If Terrain(FrameStart).X = CDefault Then
                     Exit Sub
                 Else
-                    ChangeFrame(Frame.CurrentFrame, 1)
+                    ChangeFrame(Frame.CurrentFrame, CRightDir)
                 End If
             End If
         End If
@@ -180,17 +180,17 @@ CheckForFrameBack:
 
             ' Leaving frame 1 to the left has no earlier frame, so ChangeFrame is given 0.
             If Frame.CurrentFrame = 1 Then
-                ChangeFrame(0, 2)
+                ChangeFrame(0, CLeftDir)
                 Exit Sub
             Else
                 Frame.CurrentFrame = Frame.CurrentFrame - 1
                 FrameStart = GetFrameStartIndex(Game.Level, Frame.CurrentFrame)
-                FrameEnd = FrameStart + 200 - 1
+                FrameEnd = FrameStart + CMaxObjPerFrame - 1
 
-                If Terrain(FrameStart).X = 9999 Then
+                If Terrain(FrameStart).X = CDefault Then
                     Exit Sub
                 Else
-                    ChangeFrame(Frame.CurrentFrame, 2)
+                    ChangeFrame(Frame.CurrentFrame, CLeftDir)
                 End If
             End If
         End If
@@ -239,7 +239,7 @@ CheckForGhost:
 
             For I = FrameStart To Ghost1(0).EndNum
                 ' The 9999 marker skips empty slots, whose box from 9999 to 0 would set them moving.
-                If Ghost1(I).Killed = False And Ghost1(I).X <> 9999 Then
+                If Ghost1(I).Killed = False And Ghost1(I).X <> CDefault Then
                     Call EraceGhost(I, 1)
                     Ghost1(0).Move(I)
                     DrawGhost(1, I)
@@ -305,7 +305,7 @@ CheckForGhost:
             For I = FrameStart To Ghost2(0).EndNum
                 ' The 9999 marker skips empty slots. Homing ghosts freeze once the power bar is
                 ' full.
-                If Ghost2(I).Killed = False And Ghost2(I).X <> 9999 And PowerFlag = False Then
+                If Ghost2(I).Killed = False And Ghost2(I).X <> CDefault And PowerFlag = False Then
                     Call EraceGhost(I, 2)
                     Ghost2(0).Move(I, 4)
                     DrawGhost(2, I)
@@ -351,19 +351,19 @@ CheckForGhost:
                 Fruit(I).Eaten = True
                 PlaySoundFile("sound/eatfruit.wav")
                 Select Case Fruit(I).Type
-                    Case 1
+                    Case CCherry
                         Game.Score = Game.Score + 150
                         Game.TimeLeft = Game.TimeLeft + 50
                         lblShow.Text = "Collected Cherry, Score + 150, Time + 5 Sceonds"
-                    Case 2
+                    Case CPear
                         Game.Score = Game.Score + 200
                         Game.TimeLeft = Game.TimeLeft + 100
                         lblShow.Text = "Collected Pear, Score + 200, Time + 10 Sceonds"
-                    Case 3
+                    Case CApple
                         Game.Score = Game.Score + 350
                         Game.TimeLeft = Game.TimeLeft + 150
                         lblShow.Text = "Collected Apple, Score + 350, Time + 15 Sceonds"
-                    Case 4
+                    Case CPineapple
                         Game.Score = Game.Score + 500
                         Game.Lives = Game.Lives + 1
                         lblShow.Text = "Collected Pineapple, Score + 500, + 1 EXTRA LIFE"
@@ -429,7 +429,7 @@ CheckMove:
             Pac.MoveRight(5)
 
             'Draw
-            Call DrawPac(1)
+            Call DrawPac(RightImg)
         End If
 
         If MoveLeft = True Then
@@ -438,7 +438,7 @@ CheckMove:
             Pac.MoveLeft(5)
 
             'Draw
-            Call DrawPac(2)
+            Call DrawPac(LeftImg)
         End If
 
         ' Focus goes back to the form at the end of each tick.

@@ -199,7 +199,7 @@ Partial Public Class Form1
 
         Dim intA As Integer
 
-        For intA = 0 To 84000
+        For intA = 0 To CTotalObj
 
             Dot(intA) = New CollectObj.DotProperty
             Ghost1(intA) = New BadGuys.Ghost1Property
@@ -209,31 +209,31 @@ Partial Public Class Form1
 
             ' An X and Y of 9999 marks an empty slot. mnuPlay_Click and the cheat frame checks
             ' test X against 9999.
-            Dot(intA).X = 9999
-            Dot(intA).Y = 9999
+            Dot(intA).X = CDefault
+            Dot(intA).Y = CDefault
             Dot(intA).Width = 15
             Dot(intA).Height = 15
 
-            Ghost1(intA).X = 9999
-            Ghost1(intA).Y = 9999
+            Ghost1(intA).X = CDefault
+            Ghost1(intA).Y = CDefault
             Ghost1(intA).Width = 25
             Ghost1(intA).Height = 25
             Ghost1(intA).Killed = False
 
-            Ghost2(intA).X = 9999
-            Ghost2(intA).Y = 9999
+            Ghost2(intA).X = CDefault
+            Ghost2(intA).Y = CDefault
             Ghost2(intA).Width = 25
             Ghost2(intA).Height = 25
-            Ghost2(intA).MoveXStart = 9999
-            Ghost2(intA).MoveYStart = 9999
+            Ghost2(intA).MoveXStart = CDefault
+            Ghost2(intA).MoveYStart = CDefault
 
-            Fruit(intA).X = 9999
-            Fruit(intA).Y = 9999
+            Fruit(intA).X = CDefault
+            Fruit(intA).Y = CDefault
             Fruit(intA).Width = 15
             Fruit(intA).Height = 15
 
-            Terrain(intA).X = 9999
-            Terrain(intA).Y = 9999
+            Terrain(intA).X = CDefault
+            Terrain(intA).Y = CDefault
 
         Next
 
@@ -360,12 +360,12 @@ Partial Public Class Form1
                                     ' The emptied Ghost1 slot is parked at 9998, not 9999, so
                                     ' mnuPlay_Click still treats it as present and resets it to
                                     ' its parked start of 9998.
-                                    Ghost1(intC).X = 9999 - 1
-                                    Ghost1(intC).Y = 9999 - 1
-                                    Ghost1(intC).MoveXEnd = 9999 - 1
-                                    Ghost1(intC).MoveYEnd = 9999 - 1
-                                    Ghost1(intC).MoveXStart = 9999 - 1
-                                    Ghost1(intC).MoveYStart = 9999 - 1
+                                    Ghost1(intC).X = CDefault - 1
+                                    Ghost1(intC).Y = CDefault - 1
+                                    Ghost1(intC).MoveXEnd = CDefault - 1
+                                    Ghost1(intC).MoveYEnd = CDefault - 1
+                                    Ghost1(intC).MoveXStart = CDefault - 1
+                                    Ghost1(intC).MoveYStart = CDefault - 1
                                     Ghost1(intC).Hits = 0
 
                                 End If
@@ -424,12 +424,12 @@ Partial Public Class Form1
         Dim intA As Integer
 
         Disable = False
-        For intA = 0 To 84000
-            If Ghost2(intA).X <> 9999 Then
+        For intA = 0 To CTotalObj
+            If Ghost2(intA).X <> CDefault Then
                 Ghost2(intA).X = Ghost2(intA).MoveXStart
                 Ghost2(intA).Y = Ghost2(intA).MoveYStart
             End If
-            If Ghost1(intA).X <> 9999 Then
+            If Ghost1(intA).X <> CDefault Then
                 Ghost1(intA).X = Ghost1(intA).MoveXStart
                 Ghost1(intA).Y = Ghost1(intA).MoveYStart
             End If
@@ -445,7 +445,7 @@ Partial Public Class Form1
         Pac.DotsEaten = 0
         FrameStart = 0
         ' A frame covers 200 slots, FrameStart to FrameStart + 199.
-        FrameEnd = 199
+        FrameEnd = CMaxObjPerFrame - 1
 
         SetEnd()
 
@@ -513,7 +513,7 @@ Partial Public Class Form1
             ' are empty the count is 2, which equals 5 - 4 + 1, so play steps back to frame 3.
             For intA = Frame.CurrentFrame To FramePLevel
                 dotToCheck = GetFrameStartIndex(Game.Level, intA)
-                If Terrain(dotToCheck).X = 9999 Then
+                If Terrain(dotToCheck).X = CDefault Then
                     TotalDotNotCreate = TotalDotNotCreate + 1
                 End If
             Next
@@ -521,32 +521,32 @@ Partial Public Class Form1
             If TotalDotNotCreate = FramePLevel - Frame.CurrentFrame + 1 Then
                 Frame.CurrentFrame = Frame.CurrentFrame - 1
                 FrameStart = GetFrameStartIndex(Game.Level, Frame.CurrentFrame)
-                FrameEnd = FrameStart + 200 - 1
-                ChangeFrame(0, 1)
+                FrameEnd = FrameStart + CMaxObjPerFrame - 1
+                ChangeFrame(0, CRightDir)
             Else
                 FrameStart = GetFrameStartIndex(Game.Level, Frame.CurrentFrame)
-                FrameEnd = FrameStart + 200 - 1
-                If Terrain(FrameStart).X = 9999 Then
+                FrameEnd = FrameStart + CMaxObjPerFrame - 1
+                If Terrain(FrameStart).X = CDefault Then
                     Exit Sub
                 End If
-                ChangeFrame(Frame.CurrentFrame, 1)
+                ChangeFrame(Frame.CurrentFrame, CRightDir)
             End If
         End If
 
         If CheatStr = "moviehoppingleft" Then
             ' Frame 1 has no frame to its left.
             If Frame.CurrentFrame = 1 Then
-                ChangeFrame(0, 2)
+                ChangeFrame(0, CLeftDir)
                 Exit Sub
             End If
             Frame.CurrentFrame = Frame.CurrentFrame - 1
 
             FrameStart = GetFrameStartIndex(Game.Level, Frame.CurrentFrame)
-            FrameEnd = FrameStart + 200 - 1
-            If Terrain(FrameStart).X = 9999 Then
+            FrameEnd = FrameStart + CMaxObjPerFrame - 1
+            If Terrain(FrameStart).X = CDefault Then
                 Exit Sub
             End If
-            ChangeFrame(Frame.CurrentFrame, 2)
+            ChangeFrame(Frame.CurrentFrame, CLeftDir)
         End If
         If CheatStr = "livestrong" Then
             Game.Lives = Game.Lives + 1

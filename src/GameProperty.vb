@@ -23,14 +23,14 @@ Public Class GameProperty
         Dim TmpInt As Integer
         ' Ghost1 and Ghost2 each need at least 84001 slots, or this loop throws
         ' IndexOutOfRangeException.
-        For TmpInt = 0 To 84000
+        For TmpInt = 0 To CTotalObj
             ' An X of 9999 marks an unused slot, and those slots are left untouched.
-            If Ghost2(TmpInt).X <> 9999 Then
+            If Ghost2(TmpInt).X <> CDefault Then
                 Ghost2(TmpInt).X = Ghost2(TmpInt).MoveXStart
                 Ghost2(TmpInt).Y = Ghost2(TmpInt).MoveYStart
             
             End If
-            If Ghost1(TmpInt).X <> 9999 Then
+            If Ghost1(TmpInt).X <> CDefault Then
                 Ghost1(TmpInt).X = Ghost1(TmpInt).MoveXStart
                 Ghost1(TmpInt).Y = Ghost1(TmpInt).MoveYStart
             
@@ -65,8 +65,8 @@ Public Class GameProperty
         Pac.X = CurLevel(CurLevels).XStart
         Pac.Y = CurLevel(CurLevels).YStart
         ' Count the dots in the level
-        For CurLevel1 = FrameStart To FrameStart + (FramePLevel * 200) - 1
-            If Dot(CurLevel1).X <> 9999 Then
+        For CurLevel1 = FrameStart To FrameStart + (FramePLevel * CMaxObjPerFrame) - 1
+            If Dot(CurLevel1).X <> CDefault Then
                 TempTmp = TempTmp + 1
             End If
         Next CurLevel1

@@ -63,18 +63,18 @@ Public Class Ghost1Property
         ' Only if Interval isn't 0 then check the directions
         If Interval <> 0 Then
             'Move the ghost
-            If Ghost1(Num).DirX = 1 Then
+            If Ghost1(Num).DirX = CRightDir Then
                 Ghost1(Num).X = Ghost1(Num).X + (AbsX / Interval)
             End If
-            If Ghost1(Num).DirX = 2 Then
+            If Ghost1(Num).DirX = CLeftDir Then
                 Ghost1(Num).X = Ghost1(Num).X - (AbsX / Interval)
             End If
         End If
         If Interval <> 0 Then
-            If Ghost1(Num).DirY = 3 Then
+            If Ghost1(Num).DirY = CUpDir Then
                 Ghost1(Num).Y = Ghost1(Num).Y - (AbsY / Interval)
             End If
-            If Ghost1(Num).DirY = 4 Then
+            If Ghost1(Num).DirY = CDownDir Then
                 Ghost1(Num).Y = Ghost1(Num).Y + (AbsY / Interval)
             End If
         End If
@@ -82,15 +82,15 @@ Public Class Ghost1Property
 
 
         If Ghost1(Num).X < xMin Or Ghost1(Num).X > xMax Or Ghost1(Num).Y < yMin Or Ghost1(Num).Y > yMax Then
-            If Ghost1(Num).DirX = 2 Then
-                Ghost1(Num).DirX = 1
+            If Ghost1(Num).DirX = CLeftDir Then
+                Ghost1(Num).DirX = CRightDir
             Else
-                Ghost1(Num).DirX = 2
+                Ghost1(Num).DirX = CLeftDir
             End If
-            If Ghost1(Num).DirY = 3 Then
-                Ghost1(Num).DirY = 4
+            If Ghost1(Num).DirY = CUpDir Then
+                Ghost1(Num).DirY = CDownDir
             Else
-                Ghost1(Num).DirY = 3
+                Ghost1(Num).DirY = CUpDir
             End If
         End If
     End Function
@@ -177,11 +177,11 @@ Public Class Ghost2Property
     Public Function Move(ByVal Num As Integer, ByVal Interval As Integer)
         If Ghost2(Num).X < Pac.X Then
             Ghost2(Num).X = Ghost2(Num).X + Interval
-            Ghost2(Num).DirX = 1
+            Ghost2(Num).DirX = CRightDir
 
         Else
             Ghost2(Num).X = Ghost2(Num).X - Interval
-            Ghost2(Num).DirX = 2
+            Ghost2(Num).DirX = CLeftDir
         End If
         If Ghost2(Num).Y < Pac.Y Then
             Ghost2(Num).Y = Ghost2(Num).Y + Interval
