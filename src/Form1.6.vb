@@ -16,69 +16,69 @@ Partial Public Class Form1
     ''' corrections are written straight into Pac.X. Entry 0 of Terrain holds the last index to
     ''' check.
     ''' </summary>
-    Function CheckPacHitTerrain(ByVal YY As Int32)
-        For KK As Integer = FrameStart To Terrain(0).EndNum
+    Function CheckPacHitTerrain(ByVal PacY As Int32)
+        For TerrainNum As Integer = FrameStart To Terrain(0).EndNum
             ' First check if the Pac is anywhere near the terrain
-            If Pac.X + Pac.Width > Terrain(KK).X And Pac.X < Terrain(KK).X + Terrain(KK).Width And YY + Pac.Height > Terrain(KK).Y And YY < Terrain(KK).Y + Terrain(KK).Height Then
+            If Pac.X + Pac.Width > Terrain(TerrainNum).X And Pac.X < Terrain(TerrainNum).X + Terrain(TerrainNum).Width And PacY + Pac.Height > Terrain(TerrainNum).Y And PacY < Terrain(TerrainNum).Y + Terrain(TerrainNum).Height Then
                 ' Any overlap at all marks the hero as standing, whichever side it touched.
                 Pac.StandFlag = True
                 ' Pac coming down ==============================================================
-                If Pac.JumpHeight > 0 And YY + Pac.Height > Terrain(KK).Y And YY < Terrain(KK).Y Then
+                If Pac.JumpHeight > 0 And PacY + Pac.Height > Terrain(TerrainNum).Y And PacY < Terrain(TerrainNum).Y Then
                     ' Landing on top puts the hero on the block and restores the full jump and
                     ' both jumps. This block's side checks are skipped; later blocks still correct
                     ' the hero.
                     EracePac()
-                    YY = Terrain(KK).Y - Pac.Height
+                    PacY = Terrain(TerrainNum).Y - Pac.Height
                     Pac.JumpHeight = Pac.JumpStart
                     Pac.JumpRemain = 2
-                    DrawTerrain(KK, KK)
+                    DrawTerrain(TerrainNum, TerrainNum)
                     DrawDots()
                     Continue For
                 End If
                 ' Check if Pac is going to right =================================================
-                If Pac.X <= Terrain(KK).X And Pac.X + Pac.Width >= Terrain(KK).X Then
+                If Pac.X <= Terrain(TerrainNum).X And Pac.X + Pac.Width >= Terrain(TerrainNum).X Then
                     EracePac()
                     ' Moves the hero back by the overlap so its right edge meets the block's left
                     ' edge. With X 95, width 20 and block X 110, X becomes 90.
-                    Pac.X = Pac.X - ((Pac.X + Pac.Width) - Terrain(KK).X)
+                    Pac.X = Pac.X - ((Pac.X + Pac.Width) - Terrain(TerrainNum).X)
                     Pac.JumpHeight = 0
-                    DrawTerrain(KK, KK)
+                    DrawTerrain(TerrainNum, TerrainNum)
                     DrawDots()
                     DrawFruit()
                 End If
 
                 ' Pac going up==================================================================
-                If YY <= Terrain(KK).Y + Terrain(KK).Height And YY + Pac.Height >= Terrain(KK).Y + Terrain(KK).Height And Pac.X > Terrain(KK).X And Pac.X + Pac.Width < Terrain(KK).X + Terrain(KK).Width Then
+                If PacY <= Terrain(TerrainNum).Y + Terrain(TerrainNum).Height And PacY + Pac.Height >= Terrain(TerrainNum).Y + Terrain(TerrainNum).Height And Pac.X > Terrain(TerrainNum).X And Pac.X + Pac.Width < Terrain(TerrainNum).X + Terrain(TerrainNum).Width Then
                     EracePac()
-                    ' This works out to the block's bottom edge. With a bottom of 200 and YY 195,
-                    ' YY becomes 200.
-                    YY = YY + (Terrain(KK).Y + Terrain(KK).Height - YY)
+                    ' This works out to the block's bottom edge. With a bottom of 200 and PacY 195,
+                    ' PacY becomes 200.
+                    PacY = PacY + (Terrain(TerrainNum).Y + Terrain(TerrainNum).Height - PacY)
                     Pac.JumpHeight = -1
-                    If Pac.X <= Terrain(KK).X And Pac.X + Pac.Width >= Terrain(KK).X Then
-                        YY = Terrain(KK).Y
+                    If Pac.X <= Terrain(TerrainNum).X And Pac.X + Pac.Width >= Terrain(TerrainNum).X Then
+                        PacY = Terrain(TerrainNum).Y
                     End If
-                    If Pac.X <= Terrain(KK).X + Terrain(KK).Width And Pac.X + Pac.Width >= Terrain(KK).X + Terrain(KK).Width Then
-                        YY = Terrain(KK).Y
+                    If Pac.X <= Terrain(TerrainNum).X + Terrain(TerrainNum).Width And Pac.X + Pac.Width >= Terrain(TerrainNum).X + Terrain(TerrainNum).Width Then
+                        PacY = Terrain(TerrainNum).Y
                     End If
-                    DrawTerrain(KK, KK)
+                    DrawTerrain(TerrainNum, TerrainNum)
                     DrawDots()
                     DrawFruit()
                 End If
 
                 ' Pac going left=====================================================================
-                If Pac.X <= Terrain(KK).X + Terrain(KK).Width And Pac.X + Pac.Width >= Terrain(KK).X + Terrain(KK).Width Then
+                If Pac.X <= Terrain(TerrainNum).X + Terrain(TerrainNum).Width And Pac.X + Pac.Width >= Terrain(TerrainNum).X + Terrain(TerrainNum).Width Then
                     EracePac()
                     ' Puts the hero's left edge on the block's right edge.
-                    Pac.X = Pac.X + ((Terrain(KK).X + Terrain(KK).Width) - Pac.X)
+                    Pac.X = Pac.X + ((Terrain(TerrainNum).X + Terrain(TerrainNum).Width) - Pac.X)
                     Pac.JumpHeight = 0
-                    DrawTerrain(KK, KK)
+                    DrawTerrain(TerrainNum, TerrainNum)
                     DrawDots()
                     DrawFruit()
                 End If
 
             End If
         Next
-        Return YY
+        Return PacY
     End Function
 
 #End Region
@@ -103,12 +103,12 @@ Partial Public Class Form1
         Game.SetStartPos(Game.Level)
         DrawPac(RightImg)
         DrawDots()
-        Dim LL As Integer
-        For LL = FrameStart To Ghost1(0).EndNum
-            DrawGhost(1, LL)
+        Dim GhostNum As Integer
+        For GhostNum = FrameStart To Ghost1(0).EndNum
+            DrawGhost(1, GhostNum)
         Next
-        For LL = FrameStart To Ghost2(0).EndNum
-            DrawGhost(2, LL)
+        For GhostNum = FrameStart To Ghost2(0).EndNum
+            DrawGhost(2, GhostNum)
         Next
         DrawFruit()
         ' Play resumes only after the whole level is drawn.

@@ -6,8 +6,8 @@ Partial Public Class Form1
 	Private Sub timGame_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles timGame.Tick
 		Dim I As Integer
 		Dim J As Integer
-		Dim K As Integer
-		Dim X As Integer
+		Dim FirstSlot As Integer
+		Dim EmptyFrames As Integer
 		Dim Password As String
 
         ' StandFlag is cleared and worked out again on every tick.
@@ -146,17 +146,17 @@ CheckForFrameMove:
             Frame.CurrentFrame = Frame.CurrentFrame + 1
 
             For I = Frame.CurrentFrame To FramePLevel
-                K = GetFrameStartIndex(Game.Level, I)
-                If Terrain(K).X = CDefault Then
-                    X = X + 1
+                FirstSlot = GetFrameStartIndex(Game.Level, I)
+                If Terrain(FirstSlot).X = CDefault Then
+                    EmptyFrames = EmptyFrames + 1
                 End If
             Next I
 
-            ' X counts the frames from the current one to FramePLevel whose first terrain slot
-            ' holds the 9999 marker. X is zero at the start of every tick. With FramePLevel 5 and
-            ' frame 4, X = 2 means nothing lies ahead, so the frame steps back and ChangeFrame(0,
-            ' 1) runs.
-            If X = FramePLevel - Frame.CurrentFrame + 1 Then
+            ' EmptyFrames counts the frames from the current one to FramePLevel whose first terrain
+            ' slot holds the 9999 marker. EmptyFrames is zero at the start of every tick. With
+            ' FramePLevel 5 and frame 4, EmptyFrames = 2 means nothing lies ahead, so the frame steps
+            ' back and ChangeFrame(0, CRightDir) runs.
+            If EmptyFrames = FramePLevel - Frame.CurrentFrame + 1 Then
                 Frame.CurrentFrame = Frame.CurrentFrame - 1
                 FrameStart = GetFrameStartIndex(Game.Level, Frame.CurrentFrame)
                 ' Each frame owns 200 consecutive slots, so the last one is FrameStart + 199.

@@ -249,7 +249,7 @@ Partial Public Class Form1
         Dim FileStr(5000) As String
         Dim TextL As Integer = 0
         Dim LevelC As Integer = 0
-        Dim intC As Integer = -1
+        Dim SlotNum As Integer = -1
         Dim Str As String
         Dim ObjKind As String
 
@@ -313,94 +313,94 @@ Partial Public Class Form1
                                 SplitString(Str, ObjKind)
                                 ' The file gives the slot index directly, so it must lie within 0
                                 ' to 84000. Reusing an index overwrites that slot.
-                                intC = ObjKind
+                                SlotNum = ObjKind
                                 SplitString(Str, ObjKind)
                                 SplitString(Str, ObjKind)
-                                Terrain(intC).X = CInt(ObjKind)
+                                Terrain(SlotNum).X = CInt(ObjKind)
                                 SplitString(Str, ObjKind)
                                 SplitString(Str, ObjKind)
-                                Terrain(intC).Y = CInt(ObjKind)
+                                Terrain(SlotNum).Y = CInt(ObjKind)
                                 SplitString(Str, ObjKind)
                                 SplitString(Str, ObjKind)
-                                Terrain(intC).Width = CInt(ObjKind)
+                                Terrain(SlotNum).Width = CInt(ObjKind)
                                 SplitString(Str, ObjKind)
                                 SplitString(Str, ObjKind)
-                                Terrain(intC).Height = CInt(ObjKind)
+                                Terrain(SlotNum).Height = CInt(ObjKind)
                                 SplitString(Str, ObjKind)
                                 SplitString(Str, ObjKind)
-                                Terrain(intC).Color = CInt(ObjKind)
+                                Terrain(SlotNum).Color = CInt(ObjKind)
                             Case "ghost"
                                 SplitString(Str, ObjKind)
-                                intC = ObjKind
+                                SlotNum = ObjKind
                                 SplitString(Str, ObjKind)
                                 SplitString(Str, ObjKind)
-                                Ghost1(intC).X = CInt(ObjKind)
-                                Ghost1(intC).MoveXStart = Ghost1(intC).X
+                                Ghost1(SlotNum).X = CInt(ObjKind)
+                                Ghost1(SlotNum).MoveXStart = Ghost1(SlotNum).X
                                 SplitString(Str, ObjKind)
                                 SplitString(Str, ObjKind)
-                                Ghost1(intC).Y = CInt(ObjKind)
-                                Ghost1(intC).MoveYStart = Ghost1(intC).Y
+                                Ghost1(SlotNum).Y = CInt(ObjKind)
+                                Ghost1(SlotNum).MoveYStart = Ghost1(SlotNum).Y
                                 SplitString(Str, ObjKind)
                                 SplitString(Str, ObjKind)
-                                Ghost1(intC).MoveXEnd = CInt(ObjKind)
+                                Ghost1(SlotNum).MoveXEnd = CInt(ObjKind)
                                 SplitString(Str, ObjKind)
                                 SplitString(Str, ObjKind)
-                                Ghost1(intC).MoveYEnd = CInt(ObjKind)
+                                Ghost1(SlotNum).MoveYEnd = CInt(ObjKind)
                                 SplitString(Str, ObjKind)
                                 SplitString(Str, ObjKind)
-                                Ghost1(intC).Hits = CInt(ObjKind)
+                                Ghost1(SlotNum).Hits = CInt(ObjKind)
                                 ' A ghost with Hits of 4 becomes a Ghost2 in the same slot index.
-                                If Ghost1(intC).Hits = 4 Then
+                                If Ghost1(SlotNum).Hits = 4 Then
 
-                                    Ghost2(intC).X = Ghost1(intC).X
-                                    Ghost2(intC).Y = Ghost1(intC).Y
-                                    Ghost2(intC).MoveXStart = Ghost2(intC).X
-                                    Ghost2(intC).MoveYStart = Ghost2(intC).Y
+                                    Ghost2(SlotNum).X = Ghost1(SlotNum).X
+                                    Ghost2(SlotNum).Y = Ghost1(SlotNum).Y
+                                    Ghost2(SlotNum).MoveXStart = Ghost2(SlotNum).X
+                                    Ghost2(SlotNum).MoveYStart = Ghost2(SlotNum).Y
 
                                     ' The emptied Ghost1 slot is parked at 9998, not 9999, so
                                     ' mnuPlay_Click still treats it as present and resets it to
                                     ' its parked start of 9998.
-                                    Ghost1(intC).X = CDefault - 1
-                                    Ghost1(intC).Y = CDefault - 1
-                                    Ghost1(intC).MoveXEnd = CDefault - 1
-                                    Ghost1(intC).MoveYEnd = CDefault - 1
-                                    Ghost1(intC).MoveXStart = CDefault - 1
-                                    Ghost1(intC).MoveYStart = CDefault - 1
-                                    Ghost1(intC).Hits = 0
+                                    Ghost1(SlotNum).X = CDefault - 1
+                                    Ghost1(SlotNum).Y = CDefault - 1
+                                    Ghost1(SlotNum).MoveXEnd = CDefault - 1
+                                    Ghost1(SlotNum).MoveYEnd = CDefault - 1
+                                    Ghost1(SlotNum).MoveXStart = CDefault - 1
+                                    Ghost1(SlotNum).MoveYStart = CDefault - 1
+                                    Ghost1(SlotNum).Hits = 0
 
                                 End If
                             Case "ghost2"
                                 SplitString(Str, ObjKind)
-                                intC = ObjKind
+                                SlotNum = ObjKind
                                 SplitString(Str, ObjKind)
                                 SplitString(Str, ObjKind)
-                                Ghost2(intC).X = CInt(ObjKind)
-                                Ghost2(intC).MoveXStart = Ghost2(intC).X
+                                Ghost2(SlotNum).X = CInt(ObjKind)
+                                Ghost2(SlotNum).MoveXStart = Ghost2(SlotNum).X
                                 SplitString(Str, ObjKind)
                                 SplitString(Str, ObjKind)
-                                Ghost2(intC).Y = CInt(ObjKind)
-                                Ghost2(intC).MoveYStart = Ghost2(intC).Y
+                                Ghost2(SlotNum).Y = CInt(ObjKind)
+                                Ghost2(SlotNum).MoveYStart = Ghost2(SlotNum).Y
                             Case "dot"
                                 SplitString(Str, ObjKind)
-                                intC = ObjKind
+                                SlotNum = ObjKind
                                 SplitString(Str, ObjKind)
                                 SplitString(Str, ObjKind)
-                                Dot(intC).X = CInt(ObjKind)
+                                Dot(SlotNum).X = CInt(ObjKind)
                                 SplitString(Str, ObjKind)
                                 SplitString(Str, ObjKind)
-                                Dot(intC).Y = CInt(ObjKind)
+                                Dot(SlotNum).Y = CInt(ObjKind)
                             Case "fruit"
                                 SplitString(Str, ObjKind)
-                                intC = ObjKind
+                                SlotNum = ObjKind
                                 SplitString(Str, ObjKind)
                                 SplitString(Str, ObjKind)
-                                Fruit(intC).X = CInt(ObjKind)
+                                Fruit(SlotNum).X = CInt(ObjKind)
                                 SplitString(Str, ObjKind)
                                 SplitString(Str, ObjKind)
-                                Fruit(intC).Y = CInt(ObjKind)
+                                Fruit(SlotNum).Y = CInt(ObjKind)
                                 SplitString(Str, ObjKind)
                                 SplitString(Str, ObjKind)
-                                Fruit(intC).Type = CInt(ObjKind)
+                                Fruit(SlotNum).Type = CInt(ObjKind)
                         End Select
 
                     End While
@@ -490,8 +490,8 @@ Partial Public Class Form1
         End If
     End Sub
     Private Sub mnuCheat_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuCheat.Click
-        Dim dotToCheck As Integer
-        Dim TotalDotNotCreate As Integer
+        Dim FirstSlot As Integer
+        Dim EmptyFrames As Integer
         Dim intA As Integer
 
         Pause()
@@ -512,13 +512,13 @@ Partial Public Class Form1
             ' empty. Example: FramePLevel 5 and CurrentFrame now 4 checks frames 4 and 5. If both
             ' are empty the count is 2, which equals 5 - 4 + 1, so play steps back to frame 3.
             For intA = Frame.CurrentFrame To FramePLevel
-                dotToCheck = GetFrameStartIndex(Game.Level, intA)
-                If Terrain(dotToCheck).X = CDefault Then
-                    TotalDotNotCreate = TotalDotNotCreate + 1
+                FirstSlot = GetFrameStartIndex(Game.Level, intA)
+                If Terrain(FirstSlot).X = CDefault Then
+                    EmptyFrames = EmptyFrames + 1
                 End If
             Next
 
-            If TotalDotNotCreate = FramePLevel - Frame.CurrentFrame + 1 Then
+            If EmptyFrames = FramePLevel - Frame.CurrentFrame + 1 Then
                 Frame.CurrentFrame = Frame.CurrentFrame - 1
                 FrameStart = GetFrameStartIndex(Game.Level, Frame.CurrentFrame)
                 FrameEnd = FrameStart + CMaxObjPerFrame - 1

@@ -20,22 +20,22 @@ Public Class GameProperty
         ' FrameStart is computed from CurrentFrame, so the frame has to be reset first.
         FrameStart = GetFrameStartIndex(Game.Level, Frame.CurrentFrame)
         SetEnd()
-        Dim TmpInt As Integer
+        Dim GhostNum As Integer
         ' Ghost1 and Ghost2 each need at least 84001 slots, or this loop throws
         ' IndexOutOfRangeException.
-        For TmpInt = 0 To CTotalObj
+        For GhostNum = 0 To CTotalObj
             ' An X of 9999 marks an unused slot, and those slots are left untouched.
-            If Ghost2(TmpInt).X <> CDefault Then
-                Ghost2(TmpInt).X = Ghost2(TmpInt).MoveXStart
-                Ghost2(TmpInt).Y = Ghost2(TmpInt).MoveYStart
+            If Ghost2(GhostNum).X <> CDefault Then
+                Ghost2(GhostNum).X = Ghost2(GhostNum).MoveXStart
+                Ghost2(GhostNum).Y = Ghost2(GhostNum).MoveYStart
             
             End If
-            If Ghost1(TmpInt).X <> CDefault Then
-                Ghost1(TmpInt).X = Ghost1(TmpInt).MoveXStart
-                Ghost1(TmpInt).Y = Ghost1(TmpInt).MoveYStart
+            If Ghost1(GhostNum).X <> CDefault Then
+                Ghost1(GhostNum).X = Ghost1(GhostNum).MoveXStart
+                Ghost1(GhostNum).Y = Ghost1(GhostNum).MoveYStart
             
             End If
-        Next TmpInt
+        Next GhostNum
         If Game.Lives = 0 Then
             MsgBox("Game Over!", vbOKOnly + vbCritical, "Game Over!")
             HandleHiScore(10, "score.hsf", "name.hsf", Game.Score)
@@ -59,18 +59,18 @@ Public Class GameProperty
         Game.SetStartPos(Game.Level)
     End Function
     Public Function SetStartPos(ByVal CurLevels As Integer)
-        Dim TempTmp As Integer = 0
-        Dim CurLevel1 As Integer
+        Dim DotCount As Integer = 0
+        Dim DotNum As Integer
         Game.TimeLeft = CurLevel(CurLevels).TimeL
         Pac.X = CurLevel(CurLevels).XStart
         Pac.Y = CurLevel(CurLevels).YStart
         ' Count the dots in the level
-        For CurLevel1 = FrameStart To FrameStart + (FramePLevel * CMaxObjPerFrame) - 1
-            If Dot(CurLevel1).X <> CDefault Then
-                TempTmp = TempTmp + 1
+        For DotNum = FrameStart To FrameStart + (FramePLevel * CMaxObjPerFrame) - 1
+            If Dot(DotNum).X <> CDefault Then
+                DotCount = DotCount + 1
             End If
-        Next CurLevel1
-        Game.DotsNeedToWin = TempTmp
+        Next DotNum
+        Game.DotsNeedToWin = DotCount
     End Function
     Public Property Level() As Object
         Get
