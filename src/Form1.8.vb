@@ -4,9 +4,6 @@ Imports System.ComponentModel
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-#Region "Windows Form Designer generated code "
-#End Region
-
     Private Sub timPower_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles timPower.Tick
 
         PowerTime = PowerTime - 1

@@ -20,18 +20,18 @@ Partial Public Class Welcome
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Dim NewGame As New Help
-        NewGame.Show()
+        Dim NewHelp As New Help
+        NewHelp.Show()
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        Dim NewGame As New Credits
-        NewGame.Show()
+        Dim NewCredits As New Credits
+        NewCredits.Show()
     End Sub
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
-        Dim NewGame As New HiScore
-        NewGame.Show()
+        Dim NewHiScore As New HiScore
+        NewHiScore.Show()
     End Sub
 
     <STAThread()> _
